@@ -49,7 +49,7 @@ Public Class WebSourceFetcher
         For Each match1 As Match In matches1.Matches(rchtxtSource.Text)
             rchtxtSource.Select(match1.Index, match1.Value.Length)
             rchtxtSource.SelectionColor = Color.Blue
-            rchtxtSource.Select(startSelect, -1)
+            rchtxtSource.Select(startSelect, 0)
             rchtxtSource.SelectionColor = Color.Black
         Next
 
@@ -58,7 +58,7 @@ Public Class WebSourceFetcher
         For Each match2 As Match In matches2.Matches(rchtxtSource.Text)
             rchtxtSource.Select(match2.Index, match2.Value.Length)
             rchtxtSource.SelectionColor = Color.Gray
-            rchtxtSource.Select(startSelect, -1)
+            rchtxtSource.Select(startSelect, 0)
             rchtxtSource.SelectionColor = Color.Black
         Next
         rchtxtSource.SelectionStart = startSelect
@@ -142,6 +142,10 @@ Public Class WebSourceFetcher
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim sURL As String
         sURL = "http://www.sample-software.example"
-        System.Diagnostics.Process.Start(sURL)
+        Try
+            System.Diagnostics.Process.Start(sURL)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Diagnostics.Process.Start("xdg-open", sURL)
+        End Try
     End Sub
 End Class
