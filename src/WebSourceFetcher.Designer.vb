@@ -200,7 +200,7 @@ Partial Class WebSourceFetcher
         'ExitApplicationToolStripMenuItem
         '
         Me.ExitApplicationToolStripMenuItem.Name = "ExitApplicationToolStripMenuItem"
-        Me.ExitApplicationToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.ExitApplicationToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.X), System.Windows.Forms.Keys)
         Me.ExitApplicationToolStripMenuItem.Size = New System.Drawing.Size(197, 22)
         Me.ExitApplicationToolStripMenuItem.Text = "Exit Application"
         '

@@ -10,7 +10,7 @@ Public Class WebSourceFetcher
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFetch.Click
         Try
             Dim strURL As String
-            If (txtWebAddress.Text.StartsWith("http://")) Then
+            If (txtWebAddress.Text.StartsWith("http://") Or txtWebAddress.Text.StartsWith("https://")) Then
                 strURL = txtWebAddress.Text
             Else
                 If (txtWebAddress.Text.StartsWith("www.")) Then
@@ -18,18 +18,18 @@ Public Class WebSourceFetcher
                 Else
                     strURL = "http://www." & txtWebAddress.Text
                 End If
-                strURL = "http://" & txtWebAddress.Text
             End If
             ' A malformed address throws here, and the Catch below handles it.
             Dim objWebAddress As New Uri(strURL)
             Dim objStreamReader As StreamReader
             Dim objRequest As System.Net.WebRequest
             objRequest = System.Net.WebRequest.Create(objWebAddress)
-            Dim objResponse As System.Net.WebResponse = objRequest.GetResponse
-            objStreamReader = New StreamReader(objResponse.GetResponseStream)
-            ' The reader decodes as UTF-8 (or by a byte-order mark) and ignores any charset sent
-            ' by the server.
-            rchtxtSource.Text = objStreamReader.ReadToEnd
+            Using objResponse As System.Net.WebResponse = objRequest.GetResponse
+                objStreamReader = New StreamReader(objResponse.GetResponseStream)
+                ' The reader decodes as UTF-8 (or by a byte-order mark) and ignores any charset sent
+                ' by the server.
+                rchtxtSource.Text = objStreamReader.ReadToEnd
+            End Using
         Catch ex As Exception
             MessageBox.Show("Cannot Get Source!", "Error")
         End Try

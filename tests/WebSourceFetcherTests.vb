@@ -54,19 +54,24 @@ Public Class WebSourceFetcherTests
         probe.Stop()
     End Function
 
-    ''' <summary>Serves the page once on 127.0.0.1 and returns its address.</summary>
-    Private Shared Function Serve(page As String) As String
+    ''' <summary>
+    ''' Serves the page once at a free port, whatever host the request names, noting the address it asked for;
+    ''' returns the port's address on 127.0.0.1.
+    ''' </summary>
+    Private Shared Function Serve(page As String, Optional asked As List(Of String) = Nothing) As String
+        Dim port = FreePort()
         Dim listener As New HttpListener()
-        listener.Prefixes.Add("http://127.0.0.1:" & FreePort() & "/")
+        listener.Prefixes.Add("http://*:" & port & "/")
         listener.Start()
         listener.BeginGetContext(
             Sub(result)
                 Dim context = listener.EndGetContext(result)
+                asked?.Add(context.Request.RawUrl)
                 Dim body = Text.Encoding.UTF8.GetBytes(page)
                 context.Response.OutputStream.Write(body, 0, body.Length)
                 context.Response.Close()
             End Sub, Nothing)
-        Return listener.Prefixes.First()
+        Return "http://127.0.0.1:" & port & "/"
     End Function
 
     Private Shared Function ColorAt(box As RichTextBox, index As Integer) As Integer
@@ -95,10 +100,21 @@ Public Class WebSourceFetcherTests
     End Sub
 
     <Fact>
-    Public Sub FetchPutsHttpInFrontOfAnAddressWithoutIt()
-        form.txtWebAddress.Text = Serve("plain").Substring("http://".Length)
-        form.btnFetch.PerformClick()
-        Assert.Equal("plain", form.rchtxtSource.Text)
+    Public Sub FetchCompletesAnAddressWithoutItsScheme()
+        Dim asked As New List(Of String)
+        Dim direct = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New WebProxy(Serve("plain", asked))
+        Try
+            form.txtWebAddress.Text = "sample.example"
+            form.btnFetch.PerformClick()
+            Assert.Equal("plain", form.rchtxtSource.Text)
+            form.txtWebAddress.Text = "https://sample.example/"
+            ' This server takes no https tunnel, so the fetch ends in the error box; no http request may come of it.
+            Answer(Sub() form.btnFetch.PerformClick())
+            Assert.Equal({"http://www.sample.example/"}, asked)
+        Finally
+            WebRequest.DefaultWebProxy = direct
+        End Try
     End Sub
 
     <Fact>
@@ -151,7 +167,11 @@ Public Class WebSourceFetcherTests
     End Sub
 
     <Fact>
-    Public Sub ExitApplicationClosesTheWindow()
+    Public Sub ExitApplicationClosesTheWindowButTheUndoKeysDoNot()
+        GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(
+            form.rchtxtSource, {Message.Create(form.rchtxtSource.Handle, &H100, New IntPtr(Keys.Z), IntPtr.Zero), Keys.Control Or Keys.Z})
+        Application.DoEvents()
+        Assert.False(form.IsDisposed)
         form.ExitApplicationToolStripMenuItem.PerformClick()
         ' Exit also posts a quit that would end the next dialog's loop: take it off the queue.
         Application.DoEvents()
