@@ -7,7 +7,7 @@ Public Class WebSourceFetcher
     ''' Fetches the page at the typed address into the source box, then colors it. Any failure while
     ''' building the address or downloading shows one generic error box.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFetch.Click
+    Private Sub btnFetch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFetch.Click
         Try
             Dim strURL As String
             If (txtWebAddress.Text.StartsWith("http://") Or txtWebAddress.Text.StartsWith("https://")) Then
