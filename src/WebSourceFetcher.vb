@@ -45,18 +45,18 @@ Public Class WebSourceFetcher
 
         ' The lazy ".*?" keeps each match to a single tag. "." does not cross line breaks, so a
         ' tag split over lines stays uncolored.
-        Dim matches1 = New Regex("<.*?>|<html>|</html>|<head.*?>|</head>|<body.*?>|</body>|<div.*?>|</div>|<span.*?>|</span>|<title.*?>|</title>|<style.*?>|</style>|<script.*?>|</script>|<link.*?/>|<meta.*?/>|<base.*?/>|<center.*?>|</center>|<a.*?>|</a>")
-        For Each match1 As Match In matches1.Matches(rchtxtSource.Text)
-            rchtxtSource.Select(match1.Index, match1.Value.Length)
+        Dim tagPattern = New Regex("<.*?>|<html>|</html>|<head.*?>|</head>|<body.*?>|</body>|<div.*?>|</div>|<span.*?>|</span>|<title.*?>|</title>|<style.*?>|</style>|<script.*?>|</script>|<link.*?/>|<meta.*?/>|<base.*?/>|<center.*?>|</center>|<a.*?>|</a>")
+        For Each tagMatch As Match In tagPattern.Matches(rchtxtSource.Text)
+            rchtxtSource.Select(tagMatch.Index, tagMatch.Value.Length)
             rchtxtSource.SelectionColor = Color.Blue
             rchtxtSource.Select(startSelect, 0)
             rchtxtSource.SelectionColor = Color.Black
         Next
 
         ' This runs after the tag pass, so gray wins where both patterns match.
-        Dim matches2 = New Regex("<!-.*?|.*?->")
-        For Each match2 As Match In matches2.Matches(rchtxtSource.Text)
-            rchtxtSource.Select(match2.Index, match2.Value.Length)
+        Dim commentPattern = New Regex("<!-.*?|.*?->")
+        For Each commentMatch As Match In commentPattern.Matches(rchtxtSource.Text)
+            rchtxtSource.Select(commentMatch.Index, commentMatch.Value.Length)
             rchtxtSource.SelectionColor = Color.Gray
             rchtxtSource.Select(startSelect, 0)
             rchtxtSource.SelectionColor = Color.Black
